@@ -103,8 +103,10 @@ Public Class Form_nomTrack
 
             Else
                 Dim vdistancia, vrecorrido, vvel_max_kmh, vvel_max_nudos, vvel_medi_kmh, vvel_medi_nudos, vvel_min_kmh, vvel_min_nudos As Double
-                ' The file name must be set on oTrack before ImportTrackData. The results are then
-                ' read again with the same argument order as in Load.
+                ' A new cTrack keeps the track opened before out of this one. The file name must be
+                ' set on oTrack before ImportTrackData. The results are then read again with the
+                ' same argument order as in Load.
+                oTrack = New cTrack()
                 oTrack.m_FicheroTrack = oProyecto.nomTrack
                 oTrack.ImportTrackData()
                 oTrack.leer_resultados(vvel_max_nudos, vvel_max_kmh, vvel_min_nudos, vvel_medi_kmh, vvel_medi_nudos, vvel_min_kmh, vdistancia, vrecorrido)

@@ -118,7 +118,7 @@ Public Class cTrack
 
             'Recalcular los minimos y maximos de la pantalla
             alist4.Clear()
-            For i = 1 To m_ListaPuntos.Count - 1
+            For i = 1 To m_ListaPuntos.Count
                 m_ListaPuntos.Item(i).GetData_UTM(xtrk, ytrk, ztrk)
                 aregis4.coorx = xtrk
                 aregis4.coory = ytrk
