@@ -245,11 +245,13 @@ Public Class Form_nomTrack
         vcadena888 = vcadena0_h & vcadena1_h
   
         OForm_resumen.ShowDialog()
+        OForm_resumen.Dispose()
     End Sub
 
     Private Sub Button_generarDXF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_generarDXF.Click
         Dim OForm_salida_DXF As New Form_DXF
         OForm_salida_DXF.ShowDialog()
+        OForm_salida_DXF.Dispose()
     End Sub
  
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
