@@ -6,7 +6,8 @@ Public Class Dialogos
     Implements IDisposable
 
     Private ReadOnly respuestas As New Queue(Of Action(Of Form))
-    Private ReadOnly atendidos As New List(Of Form)
+    ''' <summary>The dialogs answered, in the order they were shown.</summary>
+    Public ReadOnly atendidos As New List(Of Form)
     Private WithEvents reloj As New Timer With {.Interval = 50}
     Private fallo As Exception
 

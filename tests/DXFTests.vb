@@ -9,9 +9,7 @@ Public Class DXFTests
     Public Sub Exportar_DXF_con_capas_AB_y_cada_punto(estilo As String, marca As String, porPunto As Integer)
         Dim carpeta = CarpetaTemporal()
         Dim salida = IO.Path.Combine(carpeta, "track.dxf")
-        Dim ventana As Form = Nothing
         Dim elegir = Sub(dxf As Form)
-                         ventana = dxf
                          Dialogos.Pulsar(dxf, "eligeNom")
                          Dialogos.Control(Of RadioButton)(dxf, estilo).Checked = True
                          Dialogos.Control(Of NumericUpDown)(dxf, "txtTamañoTexto").Value = 2
@@ -21,9 +19,9 @@ Public Class DXFTests
             Using d As New Dialogos(elegir, Dialogos.Fichero(salida), Dialogos.Boton("OK"))
                 Dialogos.Pulsar(f, "Button_generarDXF")
                 Assert.Equal(0, d.Pendientes)
+                Assert.True(d.atendidos(0).IsDisposed)
             End Using
         End Using
-        Assert.True(ventana.IsDisposed)
 
         Dim lineas = IO.File.ReadAllLines(salida).Select(Function(l) l.Trim()).ToArray()
         Dim pares = Enumerable.Range(0, lineas.Length \ 2).Select(Function(i) (Codigo:=lineas(2 * i), Valor:=lineas(2 * i + 1))).ToList()

@@ -4,19 +4,14 @@ Public Class ExportarTests
     Public Sub Exportar_resultados_escribe_el_resumen()
         Dim carpeta = CarpetaTemporal()
         Dim salida = IO.Path.Combine(carpeta, "resumen.txt")
-        Dim resumen As Form = Nothing
-        Dim elegir = Sub(r As Form)
-                         resumen = r
-                         Dialogos.Pulsar(r, "eligeNom")
-                     End Sub
         Using f = AbrirTrack(TrackAMano(carpeta, "ruta1.trk", Ruta1, PAB1))
-            Using d As New Dialogos(elegir, Dialogos.Fichero(salida), Dialogos.Boton("OK"))
+            Using d As New Dialogos(Dialogos.Boton("eligeNom"), Dialogos.Fichero(salida), Dialogos.Boton("OK"))
                 Dialogos.Pulsar(f, "Button_generarDoc")
                 Assert.Equal(0, d.Pendientes)
+                ' Left to the finalizer, the closed Form_resumen ends the program under Mono.
+                Assert.True(d.atendidos(0).IsDisposed)
             End Using
         End Using
-        ' Left to the finalizer, the closed dialog ends the program under Mono.
-        Assert.True(resumen.IsDisposed)
         Dim esperado = " Resumen Track :  resumen" & vbCrLf & New String("="c, 41) & vbCrLf &
             "Velocidad Media (Nudos)     5.000" & vbCrLf & "Velocidad Maxima (Nudos)    6.000" & vbCrLf &
             "Velocidad Minima (Nudos)    4.000" & vbCrLf & "Velocidad Media (KmH)       9.260" & vbCrLf &
