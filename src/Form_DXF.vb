@@ -671,7 +671,7 @@ Public Class Form_DXF
         Dim registro As String = 0 : PrintLine(numfichDXF, registro)
         registro = "LINE" : PrintLine(numfichDXF, registro)
         registro = 5 : PrintLine(numfichDXF, registro)
-        registro = Str(incremento) : PrintLine(numfichDXF, registro)
+        registro = Trim(Str(incremento)) : PrintLine(numfichDXF, registro)
         registro = 330 : PrintLine(numfichDXF, registro)
         registro = "22" : PrintLine(numfichDXF, registro)
         registro = 100 : PrintLine(numfichDXF, registro)

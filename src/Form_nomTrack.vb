@@ -62,8 +62,8 @@ Public Class Form_nomTrack
     End Sub
 
     Private Sub eligeTrack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles eligeTrack.Click
-        ' Cleared before the dialog opens, so cancelling leaves nomTrack empty while
-        ' txtFicheroTrack keeps its old text.
+        ' Cleared before the dialog opens; cancelling gives back the name that txtFicheroTrack
+        ' still shows.
         oProyecto.nomTrack = ""
         ' Lets the user type a name that does not exist yet; the branch below offers to start that
         ' track.
@@ -124,6 +124,8 @@ Public Class Form_nomTrack
                 oTrack.m_Enabled = False
 
             End If
+        Else
+            oProyecto.nomTrack = txtFicheroTrack.Text
         End If
 
     End Sub

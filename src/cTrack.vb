@@ -87,9 +87,9 @@ Public Class cTrack
                     'No aporta nada de momento
 
                 Case "TRK"
-                    ' A TRK line must have at least 15 fields (indices 0 to 14). Val turns an
-                    ' empty or non-numeric field into 0.
-                    InsertPoint(vlines(1), vlines(2), Val(vlines(3)), Val(vlines(4)), Val(vlines(5)), _
+                    ' A TRK line must have at least 15 fields (indices 0 to 14), date first and
+                    ' time second. Val turns an empty or non-numeric field into 0.
+                    InsertPoint(vlines(2), vlines(1), Val(vlines(3)), Val(vlines(4)), Val(vlines(5)), _
                                             Val(vlines(6)), Val(vlines(7)), Val(vlines(8)), Val(vlines(9)), _
                                             Val(vlines(10)), Val(vlines(11)), Val(vlines(12)), Val(vlines(13)), Val(vlines(14)))
                 ' Every PAB line overwrites these fields, so after a reload the last PAB line in
@@ -114,7 +114,7 @@ Public Class cTrack
         FileClose(nfile)
 
         If m_ListaPuntos.Count <> 0 Then
-            oTrack.m_Enabled = True
+            m_Enabled = True
 
             'Recalcular los minimos y maximos de la pantalla
             alist4.Clear()
@@ -137,7 +137,7 @@ Public Class cTrack
                            ByVal Heading As Double, ByVal GPS_Status As Integer, ByVal GPS_Sats As Integer, ByVal GPS_Hdop As Double, ByVal GPS_Speed_Knots As Double, ByVal GPS_Speed_KmH As Double)
         Dim aux_punto As cTrackPoint
 
-        aux_punto = New cTrackPoint(Hora, Fecha, 0, 0, 0, WGS84_Latitude, WGS84_Longitude, WGS84_EllipsoidalHeight, Heading, GPS_Status, GPS_Sats, GPS_Hdop, GPS_Speed_Knots, GPS_Speed_KmH)
+        aux_punto = New cTrackPoint(Fecha, Hora, 0, 0, 0, WGS84_Latitude, WGS84_Longitude, WGS84_EllipsoidalHeight, Heading, GPS_Status, GPS_Sats, GPS_Hdop, GPS_Speed_Knots, GPS_Speed_KmH)
         m_ListaPuntos.Add(aux_punto)
     End Sub
 
@@ -146,7 +146,7 @@ Public Class cTrack
                            ByVal Heading As Double, ByVal GPS_Status As Integer, ByVal GPS_Sats As Integer, ByVal GPS_Hdop As Double, ByVal GPS_Speed_Knots As Double, ByVal GPS_Speed_KmH As Double)
         Dim aux_punto As cTrackPoint
 
-        aux_punto = New cTrackPoint(Hora, Fecha, UTM_Easting, UTM_Northing, UTM_Elevation, WGS84_Latitude, WGS84_Longitude, WGS84_EllipsoidalHeight, Heading, GPS_Status, GPS_Sats, GPS_Hdop, GPS_Speed_Knots, GPS_Speed_KmH)
+        aux_punto = New cTrackPoint(Fecha, Hora, UTM_Easting, UTM_Northing, UTM_Elevation, WGS84_Latitude, WGS84_Longitude, WGS84_EllipsoidalHeight, Heading, GPS_Status, GPS_Sats, GPS_Hdop, GPS_Speed_Knots, GPS_Speed_KmH)
         m_ListaPuntos.Add(aux_punto)
     End Sub
 
@@ -280,20 +280,23 @@ Public Class cTrack
         m_Distancia_AB = Math.Sqrt(Math.Pow(UTM_Easting_A - UTM_Easting_X, 2) + Math.Pow(UTM_Northing_A - UTM_Northing_X, 2))
 
         'Calculo del recorrido'
-        m_ListaPuntos.Item(m_Evento_A_NumPuntoTrack).GetData_UTM(Easting, Northing, Elevation)
-        UTM_Easting_Xant = Easting
-        UTM_Northing_Xant = Northing
-
-        ' Example: points (0,0), (3,4), (3,10) give 5 + 6 = 11. When B is not after A, the loop
-        ' does not run and the path length is 0.
-        For i = m_Evento_A_NumPuntoTrack + 1 To m_Evento_B_NumPuntoTrack
-            m_ListaPuntos.Item(i).GetData_UTM(Easting, Northing, Elevation)
-            distanciaEntrePuntos = Math.Sqrt(Math.Pow(Easting - UTM_Easting_Xant, 2) + Math.Pow(Northing - UTM_Northing_Xant, 2))
-            recorridoAB = recorridoAB + distanciaEntrePuntos
-
+        ' When A is not set, the path length is 0.
+        If m_Evento_A_NumPuntoTrack > 0 Then
+            m_ListaPuntos.Item(m_Evento_A_NumPuntoTrack).GetData_UTM(Easting, Northing, Elevation)
             UTM_Easting_Xant = Easting
             UTM_Northing_Xant = Northing
-        Next
+
+            ' Example: points (0,0), (3,4), (3,10) give 5 + 6 = 11. When B is not after A, the loop
+            ' does not run and the path length is 0.
+            For i = m_Evento_A_NumPuntoTrack + 1 To m_Evento_B_NumPuntoTrack
+                m_ListaPuntos.Item(i).GetData_UTM(Easting, Northing, Elevation)
+                distanciaEntrePuntos = Math.Sqrt(Math.Pow(Easting - UTM_Easting_Xant, 2) + Math.Pow(Northing - UTM_Northing_Xant, 2))
+                recorridoAB = recorridoAB + distanciaEntrePuntos
+
+                UTM_Easting_Xant = Easting
+                UTM_Northing_Xant = Northing
+            Next
+        End If
 
 
         m_Recorrido_AB = recorridoAB

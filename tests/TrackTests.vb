@@ -36,6 +36,7 @@ Public Class TrackTests
         Assert.Equal(5, IO.File.ReadAllLines(ruta).Length)
 
         Dim leido As New cTrack(ruta)
+        Assert.True(leido.m_Enabled)
         Dim a, b As Integer
         leido.LeePuntoAB(a, b)
         Assert.Equal({1, 3}, {a, b})
@@ -79,6 +80,8 @@ Public Class TrackTests
         Dim x, y, z As Double
         t.obtenerCoordenadas_A(x, y, z)
         Assert.Equal({0.0, 0, 0}, {x, y, z})
+        t.calculoDistanciaRecorrido_AB()
+        Assert.Equal(0, Valores(t)(7))
 
         t.GuardaPuntoA()
         t.borrar_evento_AB()

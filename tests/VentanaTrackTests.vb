@@ -16,6 +16,13 @@ Public Class VentanaTrackTests
             Dim x, y, z As Double
             oTrack.obtenerCoordenadas_B(x, y, z)
             Assert.Equal(7, y)
+
+            ' Cancelling the dialog keeps the track name that the window shows.
+            Using New Dialogos(Dialogos.Boton("Cancel"))
+                Dialogos.Pulsar(f, "eligeTrack")
+            End Using
+            Assert.Equal(Dialogos.Control(Of TextBox)(f, "txtFicheroTrack").Text, oProyecto.nomTrack)
+            Assert.EndsWith("ruta2.trk", oProyecto.nomTrack)
         End Using
     End Sub
 
