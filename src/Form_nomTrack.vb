@@ -29,16 +29,16 @@ Public Class Form_nomTrack
         gridMediciones.Item(0, 6).Value = "Distancia AB (m)"
         gridMediciones.Item(0, 7).Value = "Recorrido AB (m)"
 
-        Dim vdistancia, vrecorrido, vvel_max_kmh, vvel_max_nudos, vvel_medi_kmh, vvel_medi_nudos, vvel_min_kmh, vvel_min_nudos As Double
+        Dim vdistancia, vrecorrido, vvel_max_nudos, vvel_medi_nudos, vvel_medi_kmh, vvel_max_kmh, vvel_min_kmh, vvel_min_nudos As Double
         ' This argument order is repeated in eligeTrack_Click; both calls must stay in step.
-        oTrack.leer_resultados(vvel_max_nudos, vvel_max_kmh, vvel_min_nudos, vvel_medi_kmh, vvel_medi_nudos, vvel_min_kmh, vdistancia, vrecorrido)
+        oTrack.leer_resultados(vvel_medi_nudos, vvel_max_nudos, vvel_min_nudos, vvel_medi_kmh, vvel_max_kmh, vvel_min_kmh, vdistancia, vrecorrido)
         ' Three decimals, e.g. 12.3456 becomes "12.346". Button_generarDoc_Click reads these
         ' strings back from the grid.
-        gridMediciones.Item(1, 0).Value = Format(vvel_max_nudos, "0.000")
-        gridMediciones.Item(1, 1).Value = Format(vvel_max_kmh, "0.000")
+        gridMediciones.Item(1, 0).Value = Format(vvel_medi_nudos, "0.000")
+        gridMediciones.Item(1, 1).Value = Format(vvel_max_nudos, "0.000")
         gridMediciones.Item(1, 2).Value = Format(vvel_min_nudos, "0.000")
         gridMediciones.Item(1, 3).Value = Format(vvel_medi_kmh, "0.000")
-        gridMediciones.Item(1, 4).Value = Format(vvel_medi_nudos, "0.000")
+        gridMediciones.Item(1, 4).Value = Format(vvel_max_kmh, "0.000")
         gridMediciones.Item(1, 5).Value = Format(vvel_min_kmh, "0.000")
         gridMediciones.Item(1, 6).Value = Format(vdistancia, "0.000")
         gridMediciones.Item(1, 7).Value = Format(vrecorrido, "0.000")
@@ -102,19 +102,19 @@ Public Class Form_nomTrack
                 Me.Close()
 
             Else
-                Dim vdistancia, vrecorrido, vvel_max_kmh, vvel_max_nudos, vvel_medi_kmh, vvel_medi_nudos, vvel_min_kmh, vvel_min_nudos As Double
+                Dim vdistancia, vrecorrido, vvel_max_nudos, vvel_medi_nudos, vvel_medi_kmh, vvel_max_kmh, vvel_min_kmh, vvel_min_nudos As Double
                 ' A new cTrack keeps the track opened before out of this one. The file name must be
                 ' set on oTrack before ImportTrackData. The results are then read again with the
                 ' same argument order as in Load.
                 oTrack = New cTrack()
                 oTrack.m_FicheroTrack = oProyecto.nomTrack
                 oTrack.ImportTrackData()
-                oTrack.leer_resultados(vvel_max_nudos, vvel_max_kmh, vvel_min_nudos, vvel_medi_kmh, vvel_medi_nudos, vvel_min_kmh, vdistancia, vrecorrido)
-                gridMediciones.Item(1, 0).Value = Format(vvel_max_nudos, "0.000")
-                gridMediciones.Item(1, 1).Value = Format(vvel_max_kmh, "0.000")
+                oTrack.leer_resultados(vvel_medi_nudos, vvel_max_nudos, vvel_min_nudos, vvel_medi_kmh, vvel_max_kmh, vvel_min_kmh, vdistancia, vrecorrido)
+                gridMediciones.Item(1, 0).Value = Format(vvel_medi_nudos, "0.000")
+                gridMediciones.Item(1, 1).Value = Format(vvel_max_nudos, "0.000")
                 gridMediciones.Item(1, 2).Value = Format(vvel_min_nudos, "0.000")
                 gridMediciones.Item(1, 3).Value = Format(vvel_medi_kmh, "0.000")
-                gridMediciones.Item(1, 4).Value = Format(vvel_medi_nudos, "0.000")
+                gridMediciones.Item(1, 4).Value = Format(vvel_max_kmh, "0.000")
                 gridMediciones.Item(1, 5).Value = Format(vvel_min_kmh, "0.000")
                 gridMediciones.Item(1, 6).Value = Format(vdistancia, "0.000")
                 gridMediciones.Item(1, 7).Value = Format(vrecorrido, "0.000")
