@@ -153,8 +153,6 @@ Public Class Form_nomTrack
     Private Sub Button_generarDoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_generarDoc.Click
         Dim OForm_resumen As New Form_resumen
 
-        Dim vcad As String  'Cadena auxiliar
-
         Dim vcadena0 As String = gridMediciones.Item(0, 0).Value
         Dim vcadena1 As String = gridMediciones.Item(1, 0).Value
         Dim vcadena0_b As String = gridMediciones.Item(0, 1).Value
@@ -172,69 +170,22 @@ Public Class Form_nomTrack
         Dim vcadena0_h As String = gridMediciones.Item(0, 7).Value
         Dim vcadena1_h As String = gridMediciones.Item(1, 7).Value
 
-        Dim vlongitud As Integer = 25
-        vcad = "a"
-        añadir_espacios(vcadena0, vlongitud, vcad)
-
-        Dim vlongitud0_b As Integer = 25
-        vcad = "a"
-        añadir_espacios(vcadena0_b, vlongitud0_b, vcad)
-
-        Dim vlongitud0_c As Integer = 25
-        vcad = "a"
-        añadir_espacios(vcadena0_c, vlongitud0_c, vcad)
-
-        Dim vlongitud0_d As Integer = 25
-        vcad = "a"
-        añadir_espacios(vcadena0_d, vlongitud0_d, vcad)
-
-        Dim vlongitud0_e As Integer = 25
-        vcad = "a"
-        añadir_espacios(vcadena0_e, vlongitud0_e, vcad)
-
-        Dim vlongitud0_f As Integer = 25
-        vcad = "a"
-        añadir_espacios(vcadena0_f, vlongitud0_f, vcad)
-
-        Dim vlongitud0_g As Integer = 25
-        vcad = "a"
-        añadir_espacios(vcadena0_g, vlongitud0_g, vcad)
-
-        Dim vlongitud0_h As Integer = 25
-        vcad = "a"
-        añadir_espacios(vcadena0_h, vlongitud0_h, vcad)
-
-        Dim vlongitud1 As Integer = 8
-        vcad = "d"
-        añadir_espacios(vcadena1, vlongitud1, vcad)
-
-        Dim vlongitud1_b As Integer = 8
-        vcad = "d"
-        añadir_espacios(vcadena1_b, vlongitud1_b, vcad)
-
-        Dim vlongitud1_c As Integer = 8
-        vcad = "d"
-        añadir_espacios(vcadena1_c, vlongitud1_c, vcad)
-
-        Dim vlongitud1_d As Integer = 8
-        vcad = "d"
-        añadir_espacios(vcadena1_d, vlongitud1_d, vcad)
-
-        Dim vlongitud1_e As Integer = 8
-        vcad = "d"
-        añadir_espacios(vcadena1_e, vlongitud1_e, vcad)
-
-        Dim vlongitud1_f As Integer = 8
-        vcad = "d"
-        añadir_espacios(vcadena1_f, vlongitud1_f, vcad)
-
-        Dim vlongitud1_g As Integer = 8
-        vcad = "d"
-        añadir_espacios(vcadena1_g, vlongitud1_g, vcad)
-
-        Dim vlongitud1_h As Integer = 8
-        vcad = "d"
-        añadir_espacios(vcadena1_h, vlongitud1_h, vcad)
+        añadir_espacios(vcadena0, 25, "a")
+        añadir_espacios(vcadena0_b, 25, "a")
+        añadir_espacios(vcadena0_c, 25, "a")
+        añadir_espacios(vcadena0_d, 25, "a")
+        añadir_espacios(vcadena0_e, 25, "a")
+        añadir_espacios(vcadena0_f, 25, "a")
+        añadir_espacios(vcadena0_g, 25, "a")
+        añadir_espacios(vcadena0_h, 25, "a")
+        añadir_espacios(vcadena1, 8, "d")
+        añadir_espacios(vcadena1_b, 8, "d")
+        añadir_espacios(vcadena1_c, 8, "d")
+        añadir_espacios(vcadena1_d, 8, "d")
+        añadir_espacios(vcadena1_e, 8, "d")
+        añadir_espacios(vcadena1_f, 8, "d")
+        añadir_espacios(vcadena1_g, 8, "d")
+        añadir_espacios(vcadena1_h, 8, "d")
 
         ' These are set before Form_resumen is shown, so that form can read them when it opens.
         vcadena111 = vcadena0 & vcadena1
