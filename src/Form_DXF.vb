@@ -92,8 +92,8 @@ Public Class Form_DXF
         Dim reg_codigo As String
         Dim reg_valor As String
 
-        Dim sscapaAB_A As String
-        Dim sscapaAB_B As String
+        Dim sscapa As String
+        Dim sscolor As String
 
         Dim xxA As Double, yyA As Double, zzA As Double
         Dim xxB As Double, yyB As Double, zzB As Double
@@ -105,7 +105,7 @@ Public Class Form_DXF
 
         Dim xx1p, yy1P, zz1p As String
         Dim xx2p, yy2P, zz2p As String
-        Dim venta_tam_texto As String
+        Dim radio_circulo As String
         Dim alist(,) As String
         Dim alist2(,) As String
 
@@ -115,7 +115,6 @@ Public Class Form_DXF
         Dim regis As New regispuntosTrack
 
         Dim tamanotexto_base As Double
-        Dim tamanotexto_escala As Double
         Dim nveces As Integer
         Dim contador As Integer
 
@@ -164,7 +163,6 @@ Public Class Form_DXF
             escala = 1000
             escala_texto = tamanotexto_base
             escala_texto = (escala_texto * escala) / 1000
-            tamanotexto_escala = 100 / escala
 
             ' Tipos de capas :
             '  Puntos track
@@ -179,22 +177,22 @@ Public Class Form_DXF
 
             For i = 1 To nveces
 
-                sscapaAB_A = alist(i, 1)
-                sscapaAB_B = alist(i, 3)
+                sscapa = alist(i, 1)
+                sscolor = alist(i, 3)
 
                 ' Layer names are compared trimmed and upper case, so a repeated name is skipped
                 ' by the jump to 9200 and is added to the LAYER table only once; alist2 holds at
                 ' most 10 distinct layers.
                 For nn = 1 To contador
-                    If Trim(UCase(sscapaAB_A)) = Trim(UCase(alist2(nn, 1))) Then
+                    If Trim(UCase(sscapa)) = Trim(UCase(alist2(nn, 1))) Then
                         GoTo 9200
                     End If
                 Next nn
 
                 contador = contador + 1
 
-                alist2(contador, 1) = Trim(UCase(sscapaAB_A))
-                alist2(contador, 2) = sscapaAB_B
+                alist2(contador, 1) = Trim(UCase(sscapa))
+                alist2(contador, 2) = sscolor
 
 9200:
             Next
@@ -369,7 +367,7 @@ Public Class Form_DXF
                     incremento = 600
 
                     ' The text height equals the chosen size, 1 to 4.
-                    altura_texto = CDbl(Str(tamanotexto_base))
+                    altura_texto = tamanotexto_base
 
                     TP = 1
 
@@ -382,46 +380,46 @@ Public Class Form_DXF
                     ' A and B are each marked by a radius 1 circle, two diagonal lines across it
                     ' and a text label, all on PUNTOS_AB.
                     Call rutescalar(escala, xxA, yyA, zzA, xx2, yy2, zz2)
-                    sscapaAB_A = "PUNTOS_AB" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : venta_tam_texto = Str(TP)
-                    Call circulo_2000(sscapaAB_A, xx1p, yy1P, zz1p, venta_tam_texto)
+                    sscapa = "PUNTOS_AB" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : radio_circulo = Str(TP)
+                    Call circulo_2000(sscapa, xx1p, yy1P, zz1p, radio_circulo)
 
                     Call rutescalar(escala, xxB, yyB, zzB, xx2, yy2, zz2)
-                    sscapaAB_A = "PUNTOS_AB" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : venta_tam_texto = Str(TP)
-                    Call circulo_2000(sscapaAB_A, xx1p, yy1P, zz1p, venta_tam_texto)
+                    sscapa = "PUNTOS_AB" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : radio_circulo = Str(TP)
+                    Call circulo_2000(sscapa, xx1p, yy1P, zz1p, radio_circulo)
 
 
                     Call rutescalar(escala, xxA - rad, yyA - rad, zzA, xx2, yy2, zz2)
                     Call rutescalar(escala, xxA + rad, yyA + rad, zzA, xx3, yy3, zz3)
-                    sscapaAB_A = "PUNTOS_AB" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : xx2p = Str(xx3) : yy2P = Str(yy3) : zz2p = Str(zz3)
-                    Call recta_2000(sscapaAB_A, xx1p, yy1P, zz1p, xx2p, yy2P, zz2p)
+                    sscapa = "PUNTOS_AB" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : xx2p = Str(xx3) : yy2P = Str(yy3) : zz2p = Str(zz3)
+                    Call recta_2000(sscapa, xx1p, yy1P, zz1p, xx2p, yy2P, zz2p)
 
                     Call rutescalar(escala, xxA - rad, yyA + rad, zzA, xx2, yy2, zz2)
                     Call rutescalar(escala, xxA + rad, yyA - rad, zzA, xx3, yy3, zz3)
-                    sscapaAB_A = "PUNTOS_AB" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : xx2p = Str(xx3) : yy2P = Str(yy3) : zz2p = Str(zz3)
-                    Call recta_2000(sscapaAB_A, xx1p, yy1P, zz1p, xx2p, yy2P, zz2p)
+                    sscapa = "PUNTOS_AB" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : xx2p = Str(xx3) : yy2P = Str(yy3) : zz2p = Str(zz3)
+                    Call recta_2000(sscapa, xx1p, yy1P, zz1p, xx2p, yy2P, zz2p)
 
                     Call rutescalar(escala, xxB - rad, yyB - rad, zzB, xx2, yy2, zz2)
                     Call rutescalar(escala, xxB + rad, yyB + rad, zzB, xx3, yy3, zz3)
-                    sscapaAB_A = "PUNTOS_AB" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : xx2p = Str(xx3) : yy2P = Str(yy3) : zz2p = Str(zz3)
-                    Call recta_2000(sscapaAB_A, xx1p, yy1P, zz1p, xx2p, yy2P, zz2p)
+                    sscapa = "PUNTOS_AB" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : xx2p = Str(xx3) : yy2P = Str(yy3) : zz2p = Str(zz3)
+                    Call recta_2000(sscapa, xx1p, yy1P, zz1p, xx2p, yy2P, zz2p)
 
                     Call rutescalar(escala, xxB - rad, yyB + rad, zzB, xx2, yy2, zz2)
                     Call rutescalar(escala, xxB + rad, yyB - rad, zzB, xx3, yy3, zz3)
-                    sscapaAB_A = "PUNTOS_AB" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : xx2p = Str(xx3) : yy2P = Str(yy3) : zz2p = Str(zz3)
-                    Call recta_2000(sscapaAB_A, xx1p, yy1P, zz1p, xx2p, yy2P, zz2p)
+                    sscapa = "PUNTOS_AB" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : xx2p = Str(xx3) : yy2P = Str(yy3) : zz2p = Str(zz3)
+                    Call recta_2000(sscapa, xx1p, yy1P, zz1p, xx2p, yy2P, zz2p)
 
 
                     ' Labels are placed 0.6 text sizes up and right of the point; for size 2 that
                     ' is 1.2 in x and 1.2 in y.
                     Call rutescalar(escala, (xxA + (0.6 * escala_texto)), (yyA + (0.6 * escala_texto)), zzA, xx2, yy2, zz2)
                     frag = "A"
-                    sscapaAB_A = "PUNTOS_AB" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2)
-                    Call rutina_texto_2000(sscapaAB_A, frag, xx1p, yy1P, zz1p, altura_texto)
+                    sscapa = "PUNTOS_AB" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2)
+                    Call rutina_texto_2000(sscapa, frag, xx1p, yy1P, zz1p, altura_texto)
 
                     Call rutescalar(escala, (xxB + (0.6 * escala_texto)), (yyB + (0.6 * escala_texto)), zzB, xx2, yy2, zz2)
                     frag = "B"
-                    sscapaAB_A = "PUNTOS_AB" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2)
-                    Call rutina_texto_2000(sscapaAB_A, frag, xx1p, yy1P, zz1p, altura_texto)
+                    sscapa = "PUNTOS_AB" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2)
+                    Call rutina_texto_2000(sscapa, frag, xx1p, yy1P, zz1p, altura_texto)
                     '============================================================================
 
 9400:               For i = 0 To alist4.Count - 1
@@ -435,8 +433,8 @@ Public Class Form_DXF
                         If punto_circulo.Checked = True Then
                             TP = 0.15
                             Call rutescalar(escala, xx1, yy1, zz1, xx2, yy2, zz2)
-                            sscapaAB_A = "PUNTOS_TRACK" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : venta_tam_texto = Str(TP)
-                            Call circulo_2000(sscapaAB_A, xx1p, yy1P, zz1p, venta_tam_texto)
+                            sscapa = "PUNTOS_TRACK" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : radio_circulo = Str(TP)
+                            Call circulo_2000(sscapa, xx1p, yy1P, zz1p, radio_circulo)
 
                         End If
                         If punto_cruz.Checked = True Then
@@ -445,13 +443,13 @@ Public Class Form_DXF
                             rad = 0.15
                             Call rutescalar(escala, xx1 - (rad), yy1, zz1, xx2, yy2, zz2)
                             Call rutescalar(escala, xx1 + (rad), yy1, zz1, xx3, yy3, zz3)
-                            sscapaAB_A = "PUNTOS_TRACK" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : xx2p = Str(xx3) : yy2P = Str(yy3) : zz2p = Str(zz3)
-                            Call recta_2000(sscapaAB_A, xx1p, yy1P, zz1p, xx2p, yy2P, zz2p)
+                            sscapa = "PUNTOS_TRACK" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : xx2p = Str(xx3) : yy2P = Str(yy3) : zz2p = Str(zz3)
+                            Call recta_2000(sscapa, xx1p, yy1P, zz1p, xx2p, yy2P, zz2p)
 
                             Call rutescalar(escala, xx1, yy1 + (rad), zz1, xx2, yy2, zz2)
                             Call rutescalar(escala, xx1, yy1 - (rad), zz1, xx3, yy3, zz3)
-                            sscapaAB_A = "PUNTOS_TRACK" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : xx2p = Str(xx3) : yy2P = Str(yy3) : zz2p = Str(zz3)
-                            Call recta_2000(sscapaAB_A, xx1p, yy1P, zz1p, xx2p, yy2P, zz2p)
+                            sscapa = "PUNTOS_TRACK" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : xx2p = Str(xx3) : yy2P = Str(yy3) : zz2p = Str(zz3)
+                            Call recta_2000(sscapa, xx1p, yy1P, zz1p, xx2p, yy2P, zz2p)
 
 
                         End If
@@ -461,13 +459,13 @@ Public Class Form_DXF
                             rad = 0.15
                             Call rutescalar(escala, xx1 - (rad), yy1 - (rad), zz1, xx2, yy2, zz2)
                             Call rutescalar(escala, xx1 + (rad), yy1 + (rad), zz1, xx3, yy3, zz3)
-                            sscapaAB_A = "PUNTOS_TRACK" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : xx2p = Str(xx3) : yy2P = Str(yy3) : zz2p = Str(zz3)
-                            Call recta_2000(sscapaAB_A, xx1p, yy1P, zz1p, xx2p, yy2P, zz2p)
+                            sscapa = "PUNTOS_TRACK" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : xx2p = Str(xx3) : yy2P = Str(yy3) : zz2p = Str(zz3)
+                            Call recta_2000(sscapa, xx1p, yy1P, zz1p, xx2p, yy2P, zz2p)
 
                             Call rutescalar(escala, xx1 - (rad), yy1 + (rad), zz1, xx2, yy2, zz2)
                             Call rutescalar(escala, xx1 + (rad), yy1 - (rad), zz1, xx3, yy3, zz3)
-                            sscapaAB_A = "PUNTOS_TRACK" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : xx2p = Str(xx3) : yy2P = Str(yy3) : zz2p = Str(zz3)
-                            Call recta_2000(sscapaAB_A, xx1p, yy1P, zz1p, xx2p, yy2P, zz2p)
+                            sscapa = "PUNTOS_TRACK" : xx1p = Str(xx2) : yy1P = Str(yy2) : zz1p = Str(zz2) : xx2p = Str(xx3) : yy2P = Str(yy3) : zz2p = Str(zz3)
+                            Call recta_2000(sscapa, xx1p, yy1P, zz1p, xx2p, yy2P, zz2p)
                         End If
 
                     Next
@@ -607,8 +605,6 @@ Public Class Form_DXF
         Call rutpunto(yy1P)
         Call rutpunto(zz1p)
         Call rutpunto(tama)
-
-        Dim rad As Single = 0.0 ' altura
 
         incremento = incremento + 1
         Dim registro As String = 0 : PrintLine(numfichDXF, registro) 'text
